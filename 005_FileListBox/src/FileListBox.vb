@@ -80,8 +80,9 @@ Public Class FileListBox
             listaDyskow = Directory.GetLogicalDrives()
             Dim dysk As String
             For Each dysk In listaDyskow
-                ' Keeps the drive letter and colon, so "C:\" is shown as "<C:>".
-                ListBox1.Items.Add("<" + dysk.Substring(0, 2) + ">")
+                ' Keeps the drive letter and colon, so "C:\" is shown as "<C:>"; a shorter name such as "/"
+                ' is shown whole.
+                ListBox1.Items.Add("<" + Strings.Left(dysk, 2) + ">")
             Next
         End If
     End Sub

@@ -82,8 +82,8 @@ Public Class FileListBox
             ' Pobranie informacji o dyskach.
             listaDyskow = Directory.GetLogicalDrives
             For Each dysk As String In listaDyskow
-                ' Dołączenie nazwy dysku do listy (dwa pierwsze znaki zalecanego łańcucha) w nawiasach ostrych.
-                ListBox1.Items.Add("<" & dysk.Substring(0, 2) & ">")
+                ' Dołączenie nazwy dysku do listy (dwa pierwsze znaki zalecanego łańcucha, krótsza nazwa w całości) w nawiasach ostrych.
+                ListBox1.Items.Add("<" & Strings.Left(dysk, 2) & ">")
             Next
         End If
     End Sub

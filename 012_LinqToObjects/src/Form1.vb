@@ -104,6 +104,16 @@ Public Class Form1
         Dim połączenieSuma = zapytanie1.Union(zapytanie2)
         Dim połączenieIloczyn = zapytanie1.Intersect(zapytanie2)
         Dim połączenieRóżnica = zapytanie1.Except(zapytanie2)
+
+        Dim wyniki = {połączenieSuma, połączenieIloczyn, połączenieRóżnica}
+        Dim nazwy = {"Suma", "Iloczyn", "Różnica"}
+        For i = 0 To 2
+            Dim wiadomosc = nazwy(i) & " zbiorów:" & vbCrLf
+            For Each osoba In wyniki(i)
+                wiadomosc = wiadomosc & osoba.Imię & " " & osoba.Nazwisko & vbCrLf
+            Next
+            MessageBox.Show(wiadomosc)
+        Next
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
@@ -123,6 +133,12 @@ Public Class Form1
         ' Join z wykorzystaniem pola Id.
         Dim połączonyWynik = From telefon In zapytanie1 Join personalia In zapytanie2 On telefon.Id Equals personalia.Id
                        Select telefon.Id, personalia.Imię, personalia.Nazwisko, telefon.NumerTelefonu
+
+        Dim wiadomosc = "Lista telefonów:" & vbCrLf
+        For Each osoba In połączonyWynik
+            wiadomosc = wiadomosc & osoba.Id & " " & osoba.Imię & " " & osoba.Nazwisko & " " & osoba.NumerTelefonu & vbCrLf
+        Next
+        MessageBox.Show(wiadomosc)
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click

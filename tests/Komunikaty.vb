@@ -32,18 +32,55 @@ Friend NotInheritable Class Komunikaty
         Next
     End Sub
 
-    ' A Friend member of a form, such as a menu item, read by name.
-    Public Shared Function Pole(Of T)(obiekt As Object, nazwa As String) As T
-        Return CType(obiekt.GetType().GetProperty(nazwa, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(obiekt), T)
-    End Function
-
-    ' A button clicks only on a form that is shown.
-    Public Shared Sub Kliknij(okno As Form, nazwa As String)
-        okno.Show()
-        DirectCast(okno.Controls.Find(nazwa, True).Single(), Button).PerformClick()
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         zegar.Dispose()
     End Sub
 End Class
+
+Friend Module Pomoc
+    Private Const Wszystkie = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+
+    ' A Friend or Private member of an object, such as a form's menu item, read by name.
+    Public Function Pole(obiekt As Object, nazwa As String) As Object
+        Dim wlasciwosc = obiekt.GetType().GetProperty(nazwa, Wszystkie)
+        Return If(wlasciwosc IsNot Nothing, wlasciwosc.GetValue(obiekt), obiekt.GetType().GetField(nazwa, Wszystkie).GetValue(obiekt))
+    End Function
+
+    ' Calls a control's protected On… method, as Windows Forms does for the user's input.
+    Public Sub Zdarzenie(kontrolka As Control, metoda As String, argumenty As EventArgs)
+        kontrolka.GetType().GetMethod(metoda, Wszystkie, Nothing, {argumenty.GetType()}, Nothing).Invoke(kontrolka, {argumenty})
+    End Sub
+
+    Public Function Kontrolka(Of T As Control)(okno As Control, nazwa As String) As T
+        Return DirectCast(okno.Controls.Find(nazwa, True).Single(), T)
+    End Function
+
+    ' A button clicks only on a form that is shown; the messages it shows are read and answered.
+    Public Function Kliknij(okno As Form, przycisk As String, ParamArray odpowiedzi() As DialogResult) As Komunikaty
+        okno.Show()
+        Using komunikaty As New Komunikaty(odpowiedzi)
+            Kontrolka(Of Button)(okno, przycisk).PerformClick()
+            Return komunikaty
+        End Using
+    End Function
+
+    Public Function Kliknij(okno As Form, element As ToolStripItem, ParamArray odpowiedzi() As DialogResult) As Komunikaty
+        okno.Show()
+        Using komunikaty As New Komunikaty(odpowiedzi)
+            element.PerformClick()
+            Return komunikaty
+        End Using
+    End Function
+
+    ' Closes every form a test left open, such as those a form opens beside itself.
+    Public Sub ZamknijOkna()
+        For Each okno In Application.OpenForms.Cast(Of Form).ToList()
+            okno.Dispose()
+        Next
+    End Sub
+
+    ' A database file of the program's folder is made anew from its script at the next connection.
+    Public Sub SwiezaBaza(nazwa As String)
+        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, nazwa & ".db"))
+    End Sub
+End Module

@@ -107,7 +107,7 @@ Public Class Form1
 
         Try
             PobierzInformacjeOSkojarzonejAplikacji(kod, opis, polecenie, edytor)
-            poprawnyStatus = PobierzInformacjeOSkojarzonejAplikacjiUzytkownika(kod, edytorUzytkownika)
+            poprawnyStatus = PobierzInformacjeOSkojarzonejAplikacjiUzytkownika(ComboBox1.SelectedItem.ToString(), edytorUzytkownika)
             ' The user's own choice is read only when the default command lookup did not throw,
             ' and then it replaces that command.
             If poprawnyStatus Then

@@ -35,7 +35,7 @@ Partial Class Form1
         Me.AdresyDataSet = New AdoNet_SqlServer.AdresyDataSet
         Me.OsobyTableAdapter = New AdoNet_SqlServer.AdresyDataSetTableAdapters.OsobyTableAdapter
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.OsobyBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        ' OsobyBindingSource gets no BeginInit: Mono's BindingSource refuses a Sort while it initializes.
         CType(Me.AdresyDataSet, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

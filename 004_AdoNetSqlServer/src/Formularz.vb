@@ -1,0 +1,3 @@
+Public Class Formularz
+
+End Class

@@ -23,11 +23,17 @@ Friend NotInheritable Class Komunikaty
         For Each okno In Application.OpenForms.Cast(Of Form).ToList()
             If okno.Modal AndAlso okno.GetType().Assembly Is GetType(Form).Assembly AndAlso obsluzone.Add(okno) Then
                 Dim tekst = okno.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim odpowiedz = If(odpowiedzi.Count > 0, odpowiedzi.Dequeue(), DialogResult.OK)
                 If tekst IsNot Nothing Then
                     Teksty.Add(CStr(tekst.GetValue(okno)))
                     Tytuly.Add(okno.Text)
+                    okno.DialogResult = odpowiedz
+                ElseIf odpowiedz = DialogResult.OK Then
+                    ' A file dialog takes OK from its own button only: Open, with the file name set before.
+                    okno.AcceptButton.PerformClick()
+                Else
+                    okno.DialogResult = odpowiedz
                 End If
-                okno.DialogResult = If(odpowiedzi.Count > 0, odpowiedzi.Dequeue(), DialogResult.OK)
             End If
         Next
     End Sub
@@ -55,9 +61,17 @@ Friend Module Pomoc
         Return DirectCast(okno.Controls.Find(nazwa, True).Single(), T)
     End Function
 
+    ' Shows a form, with the messages its Load shows read and answered.
+    Public Function Pokaz(okno As Form) As Komunikaty
+        Using komunikaty As New Komunikaty
+            okno.Show()
+            Return komunikaty
+        End Using
+    End Function
+
     ' A button clicks only on a form that is shown; the messages it shows are read and answered.
     Public Function Kliknij(okno As Form, przycisk As String, ParamArray odpowiedzi() As DialogResult) As Komunikaty
-        okno.Show()
+        If Not okno.Visible Then Pokaz(okno)
         Using komunikaty As New Komunikaty(odpowiedzi)
             Kontrolka(Of Button)(okno, przycisk).PerformClick()
             Return komunikaty
@@ -65,7 +79,7 @@ Friend Module Pomoc
     End Function
 
     Public Function Kliknij(okno As Form, element As ToolStripItem, ParamArray odpowiedzi() As DialogResult) As Komunikaty
-        okno.Show()
+        If Not okno.Visible Then Pokaz(okno)
         Using komunikaty As New Komunikaty(odpowiedzi)
             element.PerformClick()
             Return komunikaty

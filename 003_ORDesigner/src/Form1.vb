@@ -120,7 +120,7 @@ Public Class Form1
 
         'Wyświetlanie zawartości
         komunikat = "Lista rozmówca Boba Parra:" & vbNewLine
-        For Each rozmowa In rozmowyBoba
+        For Each rozmowa In rozmowyPobrane
             komunikat = komunikat & rozmowa.Rozmowca & vbNewLine
         Next
         MessageBox.Show(komunikat)

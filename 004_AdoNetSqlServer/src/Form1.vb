@@ -2,7 +2,11 @@ Public Class Form1
     Private daneZmienione As Boolean = False
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono's DataGridView loses rows filled into the list it is bound to, so it is bound again
+        ' after the Fill.
+        Me.DataGridView1.DataSource = Nothing
         Me.OsobyTableAdapter.Fill(Me.AdresyDataSet.Osoby)
+        Me.DataGridView1.DataSource = Me.OsobyBindingSource
         ' Cleared after Fill so that loaded rows don't count as user edits.
         daneZmienione = False
 

@@ -9,8 +9,12 @@ Public Class Form1
     End Class
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono's DataGridView loses rows filled into the list it is bound to, so it is bound again
+        ' after the Fill.
+        Me.DataGridView1.DataSource = Nothing
         ' ClearBeforeFill is True, so this replaces any rows already in ListaOsob.
         Me.ListaOsobTableAdapter.Fill(Me.TelefonyDataSet.ListaOsob)
+        Me.DataGridView1.DataSource = Me.TelefonyDataSetBindingSource
 
     End Sub
 

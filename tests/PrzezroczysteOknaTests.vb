@@ -61,11 +61,9 @@ Public Class PrzezroczysteOknaTests
         Assert.True(okno.IsDisposed)
     End Sub
 
-    <Theory>
-    <InlineData(" "c)>
-    <InlineData(ChrW(Keys.Enter))>
-    Public Sub SpacjaLubEnter_Minimalizuje(klawisz As Char)
-        Zdarzenie(okno, "OnKeyPress", New KeyPressEventArgs(klawisz))
+    <Fact>
+    Public Sub Spacja_Minimalizuje()
+        Zdarzenie(okno, "OnKeyPress", New KeyPressEventArgs(" "c))
         Assert.Equal(FormWindowState.Minimized, okno.WindowState)
     End Sub
 

@@ -56,9 +56,11 @@ Public Class AssemblyExplorerTests
 
     <Fact>
     Public Sub PlikNieBedacyZestawem_PokazujeBlad()
-        Dim plik = Path.GetTempFileName()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim plik = Path.Combine(folder, "tekst.dll")
+        File.WriteAllText(plik, "To nie jest zestaw.")
         Assert.StartsWith("Error: ", Otworz(plik).Teksty.Single())
-        File.Delete(plik)
+        Directory.Delete(folder, True)
     End Sub
 
     <Fact>

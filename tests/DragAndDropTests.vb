@@ -71,6 +71,6 @@ Public Class DragAndDropTests
         Dim zrodlo = Lista(1)
         Zdarzenie(zrodlo, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, zrodlo.ClientSize.Height - 1, 0))
         Assert.Equal(10, zrodlo.Items.Count)
-        Assert.Null(okno.GetType().GetField("dragDropSource", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(okno))
+        Assert.Null(Pole(okno, "dragDropSource"))
     End Sub
 End Class

@@ -72,6 +72,8 @@ Public NotInheritable Class SqlServerCommand
         Return polecenie
     End Function
 
+    Private Shared ReadOnly Konwersja As New Regex("CONVERT\(NVarChar(\(MAX\))?,", RegexOptions.IgnoreCase)
+
     Private Shared Function NaSQLite(tekst As String) As String
         tekst = tekst.Replace("[dbo].", "")
 
@@ -80,7 +82,7 @@ Public NotInheritable Class SqlServerCommand
             tekst = top.Groups(1).Value & tekst.Substring(top.Length) & " LIMIT " & top.Groups(2).Value
         End If
 
-        Dim convert = Regex.Match(tekst, "CONVERT\(NVarChar(\(MAX\))?,", RegexOptions.IgnoreCase)
+        Dim convert = Konwersja.Match(tekst)
         While convert.Success
             ' Finds the parenthesis that closes CONVERT(.
             Dim koniec = convert.Index + convert.Length
@@ -92,7 +94,7 @@ Public NotInheritable Class SqlServerCommand
             End While
             Dim wyrazenie = tekst.Substring(convert.Index + convert.Length, koniec - 1 - convert.Index - convert.Length)
             tekst = tekst.Substring(0, convert.Index) & "CAST(" & wyrazenie & " AS TEXT)" & tekst.Substring(koniec)
-            convert = Regex.Match(tekst, "CONVERT\(NVarChar(\(MAX\))?,", RegexOptions.IgnoreCase)
+            convert = Konwersja.Match(tekst)
         End While
 
         Return tekst.Replace(" + ", " || ")

@@ -53,7 +53,7 @@ Public Class AdoNetSqlServerTests
         Dim k = Zamknij(okno, DialogResult.Yes)
         Assert.Equal({"Czy zapisać zmiany do bazy danych?"}, k.Teksty)
         Assert.Equal({"Adresy"}, k.Tytuly)
-        Assert.Equal({"Kowalska", "Wiśniewski", "Zielińska"}, Nazwiska(Otworz()).OrderBy(Function(n) n))
+        Assert.Equal({"Kowalska", "Nowak", "Zielińska"}, Nazwiska(Otworz()))
     End Sub
 
     <Fact>

@@ -66,6 +66,6 @@ Public Class AssemblyExplorerTests
     <Fact>
     Public Sub NetInfoIAbout()
         Assert.Contains(".NET Framework version: " & Environment.Version.ToString(), Kliknij(okno, Menu("nETInfoToolStripMenuItem")).Teksty.Single())
-        Assert.StartsWith(".NET Assembly Explorer (version ", Kliknij(okno, Menu("aboutToolStripMenuItem")).Teksty.Single())
+        Assert.StartsWith(".NET Assembly Explorer (version 1.0.0 VB)", Kliknij(okno, Menu("aboutToolStripMenuItem")).Teksty.Single())
     End Sub
 End Class

@@ -10,6 +10,6 @@ CREATE TABLE Osoby (
 );
 
 INSERT INTO Osoby (Imię, Nazwisko, Email, Miasto, Ulica, NumerDomu, NumerMieszkania) VALUES
-    ('Jan', 'Kowalski', 'jan.kowalski@example.com', 'Toruń', 'Szeroka', '12', '3'),
     ('Anna', 'Nowak', 'anna.nowak@example.com', 'Kraków', 'Floriańska', '5', NULL),
-    ('Piotr', 'Wiśniewski', 'piotr.wisniewski@example.com', 'Gdańsk', 'Długa', '40', '7');
+    ('Piotr', 'Wiśniewski', 'piotr.wisniewski@example.com', 'Gdańsk', 'Długa', '40', '7'),
+    ('Jan', 'Kowalski', 'jan.kowalski@example.com', 'Toruń', 'Szeroka', '12', '3');

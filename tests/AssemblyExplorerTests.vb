@@ -1,10 +1,22 @@
+' Mono's open dialog shows the working folder (".") or the chosen file's folder and, closing, can
+' deadlock with its thread making thumbnails of the images there (the tests' folder holds 009's
+' bitmap): so each test works in an empty folder of its own, on copies of the assemblies.
 Public Class AssemblyExplorerTests
     Implements IDisposable
 
-    Private ReadOnly okno As New AssemblyExplorer.Form1
+    Private ReadOnly poprzedni As String = Directory.GetCurrentDirectory()
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly okno As AssemblyExplorer.Form1
+
+    Public Sub New()
+        Directory.SetCurrentDirectory(folder)
+        okno = New AssemblyExplorer.Form1
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         okno.Dispose()
+        Directory.SetCurrentDirectory(poprzedni)
+        Directory.Delete(folder, True)
     End Sub
 
     Private Function Menu(nazwa As String) As ToolStripMenuItem
@@ -17,25 +29,32 @@ Public Class AssemblyExplorerTests
         Return Kliknij(okno, Menu("openAnAssemblyToolStripMenuItem"), DialogResult.OK)
     End Function
 
+    Private Function Kopia(zestaw As Reflection.Assembly) As String
+        Dim plik = Path.Combine(folder, Path.GetFileName(zestaw.Location))
+        File.Copy(zestaw.Location, plik)
+        Return plik
+    End Function
+
     Private Function Drzewo() As TreeView
         Return Kontrolka(Of TreeView)(okno, "treeView1")
     End Function
 
     <Fact>
     Public Sub OtwarcieZestawu_ListujeTypyIWypelniaDrzewoPierwszego()
-        Dim plik = GetType(Metody.Form1).Assembly.Location
+        Dim plik = Kopia(GetType(Metody.Form1).Assembly)
         Assert.Empty(Otworz(plik).Teksty)
         Dim typy = Kontrolka(Of ListBox)(okno, "listBox1")
-        Assert.Equal(GetType(Metody.Form1).Assembly.GetTypes(), typy.Items.Cast(Of Type)())
+        Dim program = Reflection.Assembly.LoadFrom(plik)
+        Assert.Equal(program.GetTypes(), typy.Items.Cast(Of Type)())
         Assert.Equal({"Info", "Fields", "Constructors", "Methods", "Properties", "Events", "Interfaces", "Nested Types"},
                      Drzewo().Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
         Assert.Equal("Name: " & typy.Items(0).FullName, Drzewo().Nodes(0).Nodes(0).Text)
 
-        typy.SelectedItem = GetType(Metody.Form1)
+        typy.SelectedItem = program.GetType("Metody.Form1")
         Assert.Equal("Name: Metody.Form1", Drzewo().Nodes(0).Nodes(0).Text)
         Assert.Contains("Form1()", Drzewo().Nodes(2).Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
         Assert.Contains("Uchwyt", Drzewo().Nodes(7).Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
-        Assert.Equal(".NET Assembly Explorer - " & plik, okno.Text)
+        Assert.Equal(".NET Assembly Explorer - " & program.Location, okno.Text)
     End Sub
 
     <Fact>
@@ -44,23 +63,22 @@ Public Class AssemblyExplorerTests
         Menu("assemblyInfoToolStripMenuItem").Enabled = True
         Assert.Equal({"Choose the assembly first"}, Kliknij(okno, Menu("assemblyInfoToolStripMenuItem")).Teksty)
 
-        Dim program = GetType(Metody.Form1).Assembly
-        Otworz(program.Location)
+        Dim plik = Kopia(GetType(Metody.Form1).Assembly)
+        Otworz(plik)
+        Dim program = Reflection.Assembly.LoadFrom(plik)
         Assert.Equal({"Name:   " & program.FullName & vbNewLine & "File:   " & program.Location & vbNewLine &
                       "Entry point:   " & program.EntryPoint.ToString() & vbNewLine & "Version:   " & program.ImageRuntimeVersion & vbNewLine},
                      Kliknij(okno, Menu("assemblyInfoToolStripMenuItem")).Teksty)
 
-        Otworz(GetType(FileListBox.FileListBox).Assembly.Location)
+        Otworz(Kopia(GetType(FileListBox.FileListBox).Assembly))
         Assert.Contains("Entry point:   none" & vbNewLine, Kliknij(okno, Menu("assemblyInfoToolStripMenuItem")).Teksty.Single())
     End Sub
 
     <Fact>
     Public Sub PlikNieBedacyZestawem_PokazujeBlad()
-        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Dim plik = Path.Combine(folder, "tekst.dll")
         File.WriteAllText(plik, "To nie jest zestaw.")
         Assert.StartsWith("Error: ", Otworz(plik).Teksty.Single())
-        Directory.Delete(folder, True)
     End Sub
 
     <Fact>

@@ -4,19 +4,12 @@
 Public Class AssemblyExplorerTests
     Implements IDisposable
 
-    Private ReadOnly poprzedni As String = Directory.GetCurrentDirectory()
-    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-    Private ReadOnly okno As AssemblyExplorer.Form1
-
-    Public Sub New()
-        Directory.SetCurrentDirectory(folder)
-        okno = New AssemblyExplorer.Form1
-    End Sub
+    Private ReadOnly folder As New FolderRoboczy
+    Private ReadOnly okno As New AssemblyExplorer.Form1
 
     Public Sub Dispose() Implements IDisposable.Dispose
         okno.Dispose()
-        Directory.SetCurrentDirectory(poprzedni)
-        Directory.Delete(folder, True)
+        folder.Dispose()
     End Sub
 
     Private Function Menu(nazwa As String) As ToolStripMenuItem
@@ -30,7 +23,7 @@ Public Class AssemblyExplorerTests
     End Function
 
     Private Function Kopia(zestaw As Reflection.Assembly) As String
-        Dim plik = Path.Combine(folder, Path.GetFileName(zestaw.Location))
+        Dim plik = Path.Combine(folder.Sciezka, Path.GetFileName(zestaw.Location))
         File.Copy(zestaw.Location, plik)
         Return plik
     End Function
@@ -76,7 +69,7 @@ Public Class AssemblyExplorerTests
 
     <Fact>
     Public Sub PlikNieBedacyZestawem_PokazujeBlad()
-        Dim plik = Path.Combine(folder, "tekst.dll")
+        Dim plik = Path.Combine(folder.Sciezka, "tekst.dll")
         File.WriteAllText(plik, "To nie jest zestaw.")
         Assert.StartsWith("Error: ", Otworz(plik).Teksty.Single())
     End Sub

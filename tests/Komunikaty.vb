@@ -98,3 +98,20 @@ Friend Module Pomoc
         File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, nazwa & ".db"))
     End Sub
 End Module
+
+' An empty folder of a test's own, the working folder while the test runs; deleted after it.
+Friend NotInheritable Class FolderRoboczy
+    Implements IDisposable
+
+    Private ReadOnly poprzedni As String = Directory.GetCurrentDirectory()
+    Public ReadOnly Sciezka As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Public Sub New()
+        Directory.SetCurrentDirectory(Sciezka)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.SetCurrentDirectory(poprzedni)
+        Directory.Delete(Sciezka, True)
+    End Sub
+End Class

@@ -2,16 +2,10 @@
 Public Class XmlLinqTests
     Implements IDisposable
 
-    Private ReadOnly poprzedni As String = Directory.GetCurrentDirectory()
-    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-
-    Public Sub New()
-        Directory.SetCurrentDirectory(folder)
-    End Sub
+    Private ReadOnly folder As New FolderRoboczy
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.SetCurrentDirectory(poprzedni)
-        Directory.Delete(folder, True)
+        folder.Dispose()
     End Sub
 
     ' Shows a Form1 and returns it with the messages its Load showed.

@@ -21,9 +21,14 @@ Public Class AdoNetSqlServerTests
             Where(Function(w) Not w.IsNewRow).Select(Function(w) CStr(w.Cells(1).Value))
     End Function
 
-    ' Edits the first row's surname in the grid, as the user does.
-    Private Shared Sub Edytuj(okno As AdoNet_SqlServer.Form1, nazwisko As Object)
-        Kontrolka(Of DataGridView)(okno, "DataGridView1").Rows(0).Cells(1).Value = nazwisko
+    ' Edits the first row's surname in the grid, as the user does: types it into the cell and
+    ' presses Enter.
+    Private Shared Sub Edytuj(okno As AdoNet_SqlServer.Form1, nazwisko As String)
+        Dim siatka = Kontrolka(Of DataGridView)(okno, "DataGridView1")
+        siatka.CurrentCell = siatka.Rows(0).Cells(1)
+        siatka.BeginEdit(True)
+        siatka.EditingControl.Text = nazwisko
+        GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(siatka, {Keys.Enter})
     End Sub
 
     ' Closes the form, answering its question; returns what it asked.
@@ -46,20 +51,20 @@ Public Class AdoNetSqlServerTests
     <Fact>
     Public Sub ZamkniecieZTak_ZapisujeZmianeNowyIUsunietyWiersz()
         Dim okno = Otworz()
-        Edytuj(okno, "Kowalska")
+        Edytuj(okno, "Zawada")
         Dim osoby = DirectCast(Pole(okno, "AdresyDataSet"), AdoNet_SqlServer.AdresyDataSet).Osoby
         osoby.Rows.Add(Nothing, "Ewa", "Zielińska")
         osoby.Rows(1).Delete()
         Dim k = Zamknij(okno, DialogResult.Yes)
         Assert.Equal({"Czy zapisać zmiany do bazy danych?"}, k.Teksty)
         Assert.Equal({"Adresy"}, k.Tytuly)
-        Assert.Equal({"Kowalska", "Nowak", "Zielińska"}, Nazwiska(Otworz()))
+        Assert.Equal({"Wiśniewski", "Zawada", "Zielińska"}, Nazwiska(Otworz()))
     End Sub
 
     <Fact>
     Public Sub ZamkniecieZNie_NieZapisuje()
         Dim okno = Otworz()
-        Edytuj(okno, "Kowalska")
+        Edytuj(okno, "Zawada")
         Zamknij(okno, DialogResult.No)
         Assert.True(okno.IsDisposed)
         Assert.Equal({"Kowalski", "Nowak", "Wiśniewski"}, Nazwiska(Otworz()))
@@ -68,16 +73,17 @@ Public Class AdoNetSqlServerTests
     <Fact>
     Public Sub ZamkniecieZAnuluj_ZostawiaOknoZeZmianami()
         Dim okno = Otworz()
-        Edytuj(okno, "Kowalska")
+        Edytuj(okno, "Zawada")
         Zamknij(okno, DialogResult.Cancel)
         Assert.False(okno.IsDisposed)
-        Assert.Equal("Kowalska", Nazwiska(okno).First())
+        Assert.Equal("Zawada", Nazwiska(okno).First())
     End Sub
 
     <Fact>
     Public Sub OdmowaBazy_PokazujeBladZapisu()
         Dim okno = Otworz()
-        Edytuj(okno, DBNull.Value)
+        ' A surname the database refuses (NOT NULL); Mono's grid keeps an emptied cell as "".
+        Kontrolka(Of DataGridView)(okno, "DataGridView1").Rows(0).Cells(1).Value = DBNull.Value
         Dim k = Zamknij(okno, DialogResult.Yes)
         Assert.StartsWith("Zapisanie danych nie powiodło się (", k.Teksty(1))
         Assert.Equal({"Kowalski", "Nowak", "Wiśniewski"}, Nazwiska(Otworz()))

@@ -60,7 +60,8 @@ Namespace AdresyDataSetTableAdapters
             polaczenie.ConnectionString = ustawienia.ConnectionString
             Dim przypisania = String.Join(", ", Kolumny.Select(Function(k) k & " = @" & k))
             Me._adapter = fabryka.CreateDataAdapter()
-            Me._adapter.SelectCommand = Polecenie(polaczenie, "SELECT Id, " & String.Join(", ", Kolumny) & " FROM Osoby")
+            ' Read in surname order: Mono loses the designer's sort on OsobyBindingSource, and its grid can't keep a sorted view.
+            Me._adapter.SelectCommand = Polecenie(polaczenie, "SELECT Id, " & String.Join(", ", Kolumny) & " FROM Osoby ORDER BY Nazwisko")
             Me._adapter.InsertCommand = Polecenie(polaczenie, "INSERT INTO Osoby (" & String.Join(", ", Kolumny) & ") VALUES (@" & String.Join(", @", Kolumny) & ")", Kolumny)
             Me._adapter.UpdateCommand = Polecenie(polaczenie, "UPDATE Osoby SET " & przypisania & " WHERE Id = @Id", Kolumny.Concat({"Id"}).ToArray())
             Me._adapter.DeleteCommand = Polecenie(polaczenie, "DELETE FROM Osoby WHERE Id = @Id", "Id")

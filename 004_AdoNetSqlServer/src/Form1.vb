@@ -6,9 +6,6 @@ Public Class Form1
         ' after the Fill.
         Me.DataGridView1.DataSource = Nothing
         Me.OsobyTableAdapter.Fill(Me.AdresyDataSet.Osoby)
-        ' Mono's BindingSource drops its sort for a fresh view of Osoby when AdresyDataSet ends its
-        ' initialization, so the designer's sort is set again.
-        Me.OsobyBindingSource.Sort = Me.OsobyBindingSource.Sort
         Me.DataGridView1.DataSource = Me.OsobyBindingSource
         ' Cleared after Fill so that loaded rows don't count as user edits.
         daneZmienione = False

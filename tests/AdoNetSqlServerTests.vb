@@ -28,7 +28,7 @@ Public Class AdoNetSqlServerTests
         siatka.CurrentCell = siatka.Rows(0).Cells(1)
         siatka.BeginEdit(True)
         siatka.EditingControl.Text = nazwisko
-        GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(siatka, {Keys.Enter})
+        Zdarzenie(siatka, "ProcessDialogKey", Keys.Enter)
     End Sub
 
     ' Closes the form, answering its question; returns what it asked.

@@ -52,8 +52,8 @@ Friend Module Pomoc
         Return If(wlasciwosc IsNot Nothing, wlasciwosc.GetValue(obiekt), obiekt.GetType().GetField(nazwa, Wszystkie).GetValue(obiekt))
     End Function
 
-    ' Calls a control's protected On… method, as Windows Forms does for the user's input.
-    Public Sub Zdarzenie(kontrolka As Control, metoda As String, argumenty As EventArgs)
+    ' Calls a control's protected On… or Process… method, as Windows Forms does for the user's input.
+    Public Sub Zdarzenie(kontrolka As Control, metoda As String, argumenty As Object)
         kontrolka.GetType().GetMethod(metoda, Wszystkie, Nothing, {argumenty.GetType()}, Nothing).Invoke(kontrolka, {argumenty})
     End Sub
 

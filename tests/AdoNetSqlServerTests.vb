@@ -62,6 +62,16 @@ Public Class AdoNetSqlServerTests
     End Sub
 
     <Fact>
+    Public Sub UsuniecieWiersza_PytaPrzyZamknieciuIZapisuje()
+        Dim okno = Otworz()
+        Dim siatka = Kontrolka(Of DataGridView)(okno, "DataGridView1")
+        siatka.Rows(0).Selected = True
+        Zdarzenie(siatka, "ProcessDeleteKey", Keys.Delete)
+        Assert.Equal({"Czy zapisać zmiany do bazy danych?"}, Zamknij(okno, DialogResult.Yes).Teksty)
+        Assert.Equal({"Nowak", "Wiśniewski"}, Nazwiska(Otworz()))
+    End Sub
+
+    <Fact>
     Public Sub ZamkniecieZNie_NieZapisuje()
         Dim okno = Otworz()
         Edytuj(okno, "Zawada")
@@ -80,12 +90,13 @@ Public Class AdoNetSqlServerTests
     End Sub
 
     <Fact>
-    Public Sub OdmowaBazy_PokazujeBladZapisu()
+    Public Sub OdmowaBazy_PokazujeBladZapisu_OknoZostaje()
         Dim okno = Otworz()
         ' A surname the database refuses (NOT NULL); Mono's grid keeps an emptied cell as "".
         Kontrolka(Of DataGridView)(okno, "DataGridView1").Rows(0).Cells(1).Value = DBNull.Value
         Dim k = Zamknij(okno, DialogResult.Yes)
         Assert.StartsWith("Zapisanie danych nie powiodło się (", k.Teksty(1))
+        Assert.False(okno.IsDisposed)
         Assert.Equal({"Kowalski", "Nowak", "Wiśniewski"}, Nazwiska(Otworz()))
     End Sub
 End Class

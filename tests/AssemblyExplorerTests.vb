@@ -47,6 +47,10 @@ Public Class AssemblyExplorerTests
         Assert.Equal("Name: Metody.Form1", Drzewo().Nodes(0).Nodes(0).Text)
         Assert.Contains("Form1()", Drzewo().Nodes(2).Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
         Assert.Contains("Uchwyt", Drzewo().Nodes(7).Nodes.Cast(Of TreeNode).Select(Function(w) w.Text))
+        ' No type selected, as after clearing the list for the next assembly on Windows (Mono's Clear
+        ' raises no SelectedIndexChanged): the tree stays.
+        typy.SelectedIndex = -1
+        Assert.Equal("Name: Metody.Form1", Drzewo().Nodes(0).Nodes(0).Text)
         Assert.Equal(".NET Assembly Explorer - " & program.Location, okno.Text)
     End Sub
 
@@ -72,6 +76,23 @@ Public Class AssemblyExplorerTests
         Dim plik = Path.Combine(folder.Sciezka, "tekst.dll")
         File.WriteAllText(plik, "To nie jest zestaw.")
         Assert.StartsWith("Error: ", Otworz(plik).Teksty.Single())
+    End Sub
+
+    ' Zalezny.dll's type has a field of a type from Brak.dll, which isn't saved.
+    <Fact>
+    Public Sub TypZBrakujacymZestawem_PokazujeBladIKonczyDrzewo()
+        Dim brak = AppDomain.CurrentDomain.DefineDynamicAssembly(New Reflection.AssemblyName("Brak"), Reflection.Emit.AssemblyBuilderAccess.Save, folder.Sciezka)
+        Dim typBrak = brak.DefineDynamicModule("Brak", "Brak.dll").DefineType("Brak.Typ", Reflection.TypeAttributes.Public).CreateType()
+        Dim zalezny = AppDomain.CurrentDomain.DefineDynamicAssembly(New Reflection.AssemblyName("Zalezny"), Reflection.Emit.AssemblyBuilderAccess.Save, folder.Sciezka)
+        Dim typ = zalezny.DefineDynamicModule("Zalezny", "Zalezny.dll").DefineType("Zalezny.Typ", Reflection.TypeAttributes.Public)
+        typ.DefineField("pole", typBrak, Reflection.FieldAttributes.Public)
+        typ.CreateType()
+        zalezny.Save("Zalezny.dll")
+
+        Assert.StartsWith("Error: ", Otworz(Path.Combine(folder.Sciezka, "Zalezny.dll")).Teksty.Single())
+        Assert.Equal(Cursors.Default, okno.Cursor)
+        Assert.Equal("Name: Zalezny.Typ", Drzewo().Nodes(0).Nodes(0).Text)
+        Assert.True(Menu("assemblyInfoToolStripMenuItem").Enabled)
     End Sub
 
     <Fact>

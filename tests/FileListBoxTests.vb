@@ -71,6 +71,8 @@ Public MustInherit Class FileListBoxTests(Of T As {UserControl, New})
         Assert.Contains("</>", Pozycje().Skip(5))
         Ustaw("Filtr", "*.txt")
         Assert.Equal({"[..]", "[a]", "[b]", "y.txt"}, Pozycje().Take(4))
+        Ustaw("Filtr", "")
+        Assert.Equal({"[..]", "[a]", "[b]", "x.log", "y.txt"}, Pozycje().Take(5))
     End Sub
 
     <Fact>
@@ -103,13 +105,13 @@ Public MustInherit Class FileListBoxTests(Of T As {UserControl, New})
     End Sub
 
     <Fact>
-    Public Sub DwukrotneKlikniecie_BezMozliwosciZmiany_NicNieRobi()
+    Public Sub DwukrotneKlikniecie_BezMozliwosciZmiany_TylkoPlik()
         Ustaw("MozliweZmienianieKatalogow", False)
         DwukrotnieKliknij("[a]")
         DwukrotnieKliknij("x.log")
         Assert.Equal(folder, Pole(plikiLista, "ŚcieżkaKatalogu"))
         Assert.Empty(zmianyKatalogu)
-        Assert.Empty(kliknietePliki)
+        Assert.Equal({Path.Combine(folder, "x.log")}, kliknietePliki)
     End Sub
 
     <Fact>
@@ -124,8 +126,11 @@ Public MustInherit Class FileListBoxTests(Of T As {UserControl, New})
     End Sub
 
     <Fact>
-    Public Sub BrakujacyKatalog_Rzuca()
+    Public Sub BrakujacyKatalog_Rzuca_PoprzedniZostaje()
         Assert.Throws(Of DirectoryNotFoundException)(Sub() Ustaw("ŚcieżkaKatalogu", Path.Combine(folder, "brak")))
+        Assert.Equal(folder, Pole(plikiLista, "ŚcieżkaKatalogu"))
+        Ustaw("Filtr", "*.txt")
+        Assert.Equal({"[..]", "[a]", "[b]", "y.txt"}, Pozycje().Take(4))
     End Sub
 
     <Fact>

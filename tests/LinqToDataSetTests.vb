@@ -23,15 +23,19 @@ Public Class LinqToDataSetTests
         Assert.Equal({"Bob Parr 39", "Helena Parr 40", "Wiola Parr 14", "Maks Parr 11", "Jack-Jack Parr 1"}, Siatka())
     End Sub
 
+    ' The second click builds the table anew from the ages as they are then.
     <Theory>
     <InlineData("Button1")>
     <InlineData("Button2")>
-    Public Sub TamIZPowrotem_TabelaPelnoletnichWSiatce_DrugieKlikniecieRzuca(przycisk As String)
+    Public Sub TamIZPowrotem_TabelaPelnoletnichWSiatce_KolejneKlikniecieJaOdnawia(przycisk As String)
         Dim k = Kliknij(okno, przycisk)
         Assert.Equal({"Kolumny tabeli:" & vbNewLine & "Id" & vbNewLine & "Imię" & vbNewLine & "Nazwisko" & vbNewLine & "NumerTelefonu" & vbNewLine & "Wiek" & vbNewLine,
                       "Nazwy tabel:" & vbNewLine & "ListaOsob" & vbNewLine & "ListaOsobPelnoletnich" & vbNewLine}, k.Teksty)
         Assert.Equal({"Bob Parr 39", "Helena Parr 40"}, Siatka())
-        Assert.Throws(Of DuplicateNameException)(Sub() Kliknij(okno, przycisk))
+
+        DirectCast(Pole(okno, "TelefonyDataSet"), DataSet).Tables("ListaOsob").Select("Imię = 'Wiola'").Single()("Wiek") = 18
+        Assert.Equal(k.Teksty, Kliknij(okno, przycisk).Teksty)
+        Assert.Equal({"Bob Parr 39", "Helena Parr 40", "Wiola Parr 18"}, Siatka())
     End Sub
 
     <Fact>

@@ -22,12 +22,12 @@ Public Class LinqToObjectsTests
                      Kliknij(okno, "Button2").Teksty)
     End Sub
 
-    ' Anonymous types without Key compare by reference: Helena of both queries counts twice.
+    ' Helena is in both queries.
     <Fact>
     Public Sub LaczenieSuma_SumaIloczynIRoznica()
-        Assert.Equal({"Suma zbiorów:" & vbCrLf & "Bob Parr" & vbCrLf & "Helena Parr" & vbCrLf & "Helena Parr" & vbCrLf & "Wiola Parr" & vbCrLf,
-                      "Iloczyn zbiorów:" & vbCrLf,
-                      "Różnica zbiorów:" & vbCrLf & "Bob Parr" & vbCrLf & "Helena Parr" & vbCrLf}, Kliknij(okno, "Button3").Teksty)
+        Assert.Equal({"Suma zbiorów:" & vbCrLf & "Bob Parr" & vbCrLf & "Helena Parr" & vbCrLf & "Wiola Parr" & vbCrLf,
+                      "Iloczyn zbiorów:" & vbCrLf & "Helena Parr" & vbCrLf,
+                      "Różnica zbiorów:" & vbCrLf & "Bob Parr" & vbCrLf}, Kliknij(okno, "Button3").Teksty)
     End Sub
 
     <Fact>

@@ -47,6 +47,14 @@ Public Class XmlLinqTests
     End Sub
 
     <Fact>
+    Public Sub PrzedPierwszymZamknieciem_WybraneWartosciPokazujaBlad()
+        Dim k As Komunikaty = Nothing
+        Dim okno = Otworz(k)
+        Assert.StartsWith("Błąd podczas odczytywania pliku XML:" & vbNewLine, Kliknij(okno, "Button1").Teksty.Single())
+        okno.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub WybraneWartosci_Ustawien()
         Dim okno = ZUstawieniami()
         Assert.Equal({"Wersja XML: 1.0", "Nazwa elementu głównego: opcje",
@@ -71,9 +79,9 @@ Public Class XmlLinqTests
         Assert.Equal({"Jack-Jack", "Maks", "Wiola", "Bob", "Helen"}, osoby.Select(Function(o) o.Element("Imię").Value))
         Assert.Equal("1", osoby.First().Element("Wiek").Value)
 
-        Assert.Equal({"Lista osób pełnoletnich:" & vbNewLine & "Jack-Jack Parr (1)" & vbNewLine & "Maks Parr (11)" & vbNewLine &
-                      "Wiola Parr (14)" & vbNewLine & "Bob Parr (39)" & vbNewLine & "Helen Parr (40)" & vbNewLine}, Kliknij(okno, "Button4").Teksty)
-        Assert.Equal({"Lista osób pełnoletnich:" & vbNewLine & "Bob Parr (39)" & vbNewLine & "Helen Parr (40)" & vbNewLine}, Kliknij(okno, "Button6").Teksty)
+        Dim pelnoletni = {"Lista osób pełnoletnich:" & vbNewLine & "Bob Parr (39)" & vbNewLine & "Helen Parr (40)" & vbNewLine}
+        Assert.Equal(pelnoletni, Kliknij(okno, "Button4").Teksty)
+        Assert.Equal(pelnoletni, Kliknij(okno, "Button6").Teksty)
         okno.Dispose()
     End Sub
 

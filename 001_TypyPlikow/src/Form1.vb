@@ -13,7 +13,9 @@ Public Class Form1
                 Try
                     ' A key with no default value yields Nothing, so ToString throws and that
                     ' extension is left out.
-                    typ = klucz.OpenSubKey(listaKodow).GetValue("").ToString()
+                    Using podklucz = klucz.OpenSubKey(listaKodow)
+                        typ = podklucz.GetValue("").ToString()
+                    End Using
                     rozszerzenia.Add(listaKodow, typ)
                 Catch ex As NullReferenceException
                     Continue For
@@ -42,14 +44,19 @@ Public Class Form1
 
         Try
             ' With no default verb under "shell", "open" is assumed.
-            polecenie = klucz.OpenSubKey("shell").GetValue("").ToString()
+            Using powloka = klucz.OpenSubKey("shell")
+                polecenie = powloka.GetValue("").ToString()
+            End Using
         Catch
             polecenie = "open"
         End Try
 
         Try
-            edytor = klucz.OpenSubKey("shell").OpenSubKey(polecenie).OpenSubKey("command").GetValue("").ToString()
+            Using powloka = klucz.OpenSubKey("shell"), czynnosc = powloka.OpenSubKey(polecenie), komenda = czynnosc.OpenSubKey("command")
+                edytor = komenda.GetValue("").ToString()
+            End Using
         Catch
+            klucz.Close()
             Throw New Exception("Brak informacji o domyślnym edytorze dla typu " & kod)
         End Try
 

@@ -22,7 +22,8 @@ Public Class Form1
         For Each osoba In listaOsobDoroslych
             komunikat &= osoba.Imię & " " & osoba.Nazwisko & " (" & osoba.Wiek & ")" & vbNewLine
         Next
-        ' If no one is 18 or older, First below throws, while Count and Sum return 0.
+        ' If no one is 18 or older, Count gives 0, SQL's SUM gives NULL (read as 0 here) and the
+        ' first name shows empty.
         MessageBox.Show(komunikat)
 
         'Typ obiektu
@@ -32,10 +33,10 @@ Public Class Form1
         MessageBox.Show("Ilość pobranych rekordów: " & listaOsobDoroslych.Count.ToString)
 
         'Suma wieków
-        MessageBox.Show("Suma wieku wybranych osób: " & listaOsobDoroslych.Sum(Function(osoba) osoba.Wiek).ToString)
+        MessageBox.Show("Suma wieku wybranych osób: " & If(listaOsobDoroslych.Sum(Function(osoba) CType(osoba.Wiek, Integer?)), 0).ToString)
 
         'Pierwszy rekord
-        MessageBox.Show("Imię pierwszej osoby: " & listaOsobDoroslych.First.Imię)
+        MessageBox.Show("Imię pierwszej osoby: " & listaOsobDoroslych.FirstOrDefault()?.Imię)
 
         'Wyświetlanie całej listy osób
         komunikat = "Pełna lista osób:" & vbNewLine

@@ -19,7 +19,8 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If daneZmienione = False Then
+        ' A row deleted in the grid changes no cell value, but the data set has it.
+        If daneZmienione = False And Not Me.AdresyDataSet.HasChanges() Then
             Exit Sub
         End If
 
@@ -36,6 +37,8 @@ Public Class Form1
                     Me.OsobyTableAdapter.Update(Me.AdresyDataSet.Osoby)
                 Catch ex As Exception
                     MessageBox.Show("Zapisanie danych nie powiodło się (" & ex.Message & ")")
+                    ' The form stays open, so that the edits that weren't saved aren't lost.
+                    e.Cancel = True
                 End Try
             ' No closes without saving.
             Case Windows.Forms.DialogResult.No

@@ -60,8 +60,8 @@ Public Class FileListBox
         End If
         If uwzglednijPliki Then
             ' jeżeli nie podano filtru to pobiera informacje o wszystkich plikach
-            If mFiltr IsNot Nothing Then
-                ' A Nothing filter means every file in the directory is shown.
+            If Not String.IsNullOrEmpty(mFiltr) Then
+                ' A filter that is Nothing or empty means every file in the directory is shown.
                 listaPlikow = Directory.GetFiles(sciezkaKatalogu, mFiltr)
             Else
                 listaPlikow = Directory.GetFiles(sciezkaKatalogu)
@@ -108,11 +108,6 @@ Public Class FileListBox
         Dim liczba_widocznych_katalogow As Integer
         Dim nazwaKatalogu, nazwaPliku As String
 
-        If Not MozliweZmienianieKatalogow Then
-            Exit Sub
-        End If
-
-
         ' The list is laid out as "[..]", then directories, then files, then drives. This offset
         ' removes "[..]" so that index 0 is the first directory. Example: with "[..]", 3
         ' directories and 2 files, SelectedIndex 0 gives -1 (parent), 1 to 3 give directories 0 to
@@ -141,10 +136,20 @@ Public Class FileListBox
             nazwaKatalogu = listaDyskow(indeksElementuWyswietlanegoNaLiscie - zakresElementowZbioruList)
         End If
 
-        If ((nazwaKatalogu IsNot Nothing) And Directory.Exists(nazwaKatalogu)) Then
+        ' MozliweZmienianieKatalogow restricts only the folder changes, not the file double-click.
+        If MozliweZmienianieKatalogow And (nazwaKatalogu IsNot Nothing) And Directory.Exists(nazwaKatalogu) Then
 
+            Dim poprzedniKatalog As String = sciezkaKatalogu
             sciezkaKatalogu = System.IO.Path.GetFullPath(nazwaKatalogu)
-            PobierzZawartoscKatalogu()
+            Try
+                PobierzZawartoscKatalogu()
+            Catch ex As UnauthorizedAccessException
+                ' A folder the user may not read: the previous one stays shown.
+                sciezkaKatalogu = poprzedniKatalog
+                PobierzZawartoscKatalogu()
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
             Me.OnZmianaKatalogu(Me, e)
             ' The watcher follows the directory only after a successful reload.
             FileSystemWatcher1.Path = sciezkaKatalogu
@@ -173,12 +178,19 @@ Public Class FileListBox
             Return sciezkaKatalogu
         End Get
         Set(ByVal value As String)
-            ' Reloads immediately, so a missing directory throws here, and ZmianaKatalogu is not
-            ' raised.
+            ' Reloads immediately, so a missing directory throws here, ZmianaKatalogu is not
+            ' raised, and the previous directory stays shown.
+            Dim poprzedniKatalog As String = sciezkaKatalogu
             sciezkaKatalogu = value
-            PobierzZawartoscKatalogu()
+            Try
+                PobierzZawartoscKatalogu()
+            Catch
+                sciezkaKatalogu = poprzedniKatalog
+                PobierzZawartoscKatalogu()
+                Throw
+            End Try
             OnZmianaKatalogu(Me, New System.EventArgs())
-            FileSystemWatcher1.Path = value
+            FileSystemWatcher1.Path = sciezkaKatalogu
         End Set
     End Property
 

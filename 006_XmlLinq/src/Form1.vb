@@ -49,7 +49,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim doc As XDocument = XDocument.Load("Ustawienia.xml")
+        Dim doc As XDocument = WczytajXml("Ustawienia.xml")
+        If doc Is Nothing Then
+            Exit Sub
+        End If
         ' This reads the declaration stored in the file, which FormClosed writes as version 1.0.
         Dim wer As String = doc.Declaration.Version
         MessageBox.Show("Wersja XML: " & wer)
@@ -87,16 +90,20 @@ Public Class Form1
                                                 ) _
                                             ) _
                                    )
-      ' Buttons 4, 6 and 7 load this file, so it must exist before they are used.
+      ' Buttons 4, 6 and 7 load this file; before it exists they show an error.
       osoby.Save("ListaOsob.xml")
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim doc As XDocument = XDocument.Load("ListaOsob.xml")
+        Dim doc As XDocument = WczytajXml("ListaOsob.xml")
+        If doc Is Nothing Then
+            Exit Sub
+        End If
         ' The query is deferred, so any Integer.Parse error surfaces inside the For Each below,
         ' not here.
         Dim osoby As IEnumerable(Of Osoba) = _
             From xosoba As XElement In doc.Descendants("Osoba") _
+            Where Integer.Parse(xosoba.Element("Wiek").Value) >= 18 _
             Select New Osoba With {.Id = Integer.Parse(xosoba.Attribute("Id").Value), _
                                    .Imię = xosoba.Element("Imię").Value, _
                                    .Nazwisko = xosoba.Element("Nazwisko").Value, _
@@ -111,7 +118,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim doc As XDocument = XDocument.Load("Ustawienia.xml")
+        Dim doc As XDocument = WczytajXml("Ustawienia.xml")
+        If doc Is Nothing Then
+            Exit Sub
+        End If
         Dim elementy As IEnumerable(Of XElement) = _
             From element In doc.Descendants _
             Where element.Name = "X" _
@@ -127,7 +137,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim doc As XDocument = XDocument.Load("ListaOsob.xml")
+        Dim doc As XDocument = WczytajXml("ListaOsob.xml")
+        If doc Is Nothing Then
+            Exit Sub
+        End If
         Dim imions As IEnumerable(Of String) = _
             From osoba As XElement In doc.Descendants("Osoba") _
             Where Integer.Parse(osoba.Element("Wiek").Value) >= 18 _
@@ -143,7 +156,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        Dim doc As XDocument = XDocument.Load("ListaOsob.xml")
+        Dim doc As XDocument = WczytajXml("ListaOsob.xml")
+        If doc Is Nothing Then
+            Exit Sub
+        End If
         Dim selelem As IEnumerable(Of XElement) = _
         From Osoba As XElement In doc.Descendants("Osoba") _
         Where Osoba.Element("Imię").Value = "Maks" AndAlso _
@@ -161,6 +177,17 @@ Public Class Form1
         End If
         doc.Save("ListaOsob.xml")
     End Sub
+
+    ' Reads one of the form's XML files. One that is missing (Ustawienia.xml until the form has
+    ' closed once, ListaOsob.xml until Button2 writes it) or isn't XML gives a message and Nothing.
+    Private Function WczytajXml(ByVal plik As String) As XDocument
+        Try
+            Return XDocument.Load(plik)
+        Catch ex As Exception
+            MessageBox.Show("Błąd podczas odczytywania pliku XML:" & vbNewLine & ex.Message)
+            Return Nothing
+        End Try
+    End Function
 
     ''' <summary>
     ''' Public fields with no validation. NumerTelefonu is an Integer, so leading zeros cannot be

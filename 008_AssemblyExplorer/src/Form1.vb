@@ -35,90 +35,100 @@ Public Class Form1
 
     Private Sub listBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listBox1.SelectedIndexChanged
 
+        ' Clearing the list for another assembly leaves no type selected.
+        If listBox1.SelectedIndex < 0 Then
+            Exit Sub
+        End If
+
         Me.Cursor = Cursors.WaitCursor
-        ' This cast relies on every item being a Type added when the assembly was loaded.
-        Dim t As Type = DirectCast(listBox1.SelectedItem, Type)
+        Try
+            ' This cast relies on every item being a Type added when the assembly was loaded.
+            Dim t As Type = DirectCast(listBox1.SelectedItem, Type)
 
-        ' The tree is not redrawn until EndUpdate, and the category nodes get indices 0 to 7 in
-        ' the order they are added below, so those Nodes(n) lookups depend on this order.
-        treeView1.BeginUpdate()
-        treeView1.Nodes.Clear()
+            ' The tree is not redrawn until EndUpdate, and the category nodes get indices 0 to 7 in
+            ' the order they are added below, so those Nodes(n) lookups depend on this order.
+            treeView1.BeginUpdate()
+            treeView1.Nodes.Clear()
 
-        ' info
-        treeView1.Nodes.Add(New TreeNode("Info"))
-        treeView1.Nodes(0).Nodes.Add(New TreeNode("Name: " + t.FullName))
-        treeView1.Nodes(0).Nodes.Add(New TreeNode("Assembly: " + t.Assembly.ToString))
-        treeView1.Nodes(0).Nodes.Add(New TreeNode("Attributes: " & t.Attributes))
-        treeView1.Nodes(0).Nodes.Add(New TreeNode("Scope: " + If(t.IsPublic, "public", "not public")))
-        treeView1.Nodes(0).Nodes.Add(New TreeNode("Class: " & t.IsClass))
+            ' info
+            treeView1.Nodes.Add(New TreeNode("Info"))
+            treeView1.Nodes(0).Nodes.Add(New TreeNode("Name: " + t.FullName))
+            treeView1.Nodes(0).Nodes.Add(New TreeNode("Assembly: " + t.Assembly.ToString))
+            treeView1.Nodes(0).Nodes.Add(New TreeNode("Attributes: " & t.Attributes))
+            treeView1.Nodes(0).Nodes.Add(New TreeNode("Scope: " + If(t.IsPublic, "public", "not public")))
+            treeView1.Nodes(0).Nodes.Add(New TreeNode("Class: " & t.IsClass))
 
 
-        ' fields
-        treeView1.Nodes.Add(New TreeNode("Fields"))
-        ' With no binding flags, these Get calls return only public members.
-        Dim fields As Reflection.FieldInfo() = t.GetFields()
-        For Each f As Reflection.FieldInfo In fields
-            treeView1.Nodes(1).Nodes.Add(If(f.IsStatic, "static", "") + "  " + f.FieldType.ToString + "  " + f.Name)
-        Next
-
-        ' constructors
-        treeView1.Nodes.Add(New TreeNode("Constructors"))
-        Dim constructors As Reflection.ConstructorInfo() = t.GetConstructors()
-        For Each c As Reflection.ConstructorInfo In constructors
-            Dim s As String = ""
-            Dim pars As Reflection.ParameterInfo() = c.GetParameters()
-            For Each p As Reflection.ParameterInfo In pars
-                s &= p.ParameterType.ToString + " " + p.Name + ","
+            ' fields
+            treeView1.Nodes.Add(New TreeNode("Fields"))
+            ' With no binding flags, these Get calls return only public members.
+            Dim fields As Reflection.FieldInfo() = t.GetFields()
+            For Each f As Reflection.FieldInfo In fields
+                treeView1.Nodes(1).Nodes.Add(If(f.IsStatic, "static", "") + "  " + f.FieldType.ToString + "  " + f.Name)
             Next
-            ' This drops the trailing comma. A parameterless constructor leaves s empty and shows
-            ' "()".
-            If s.Length > 0 Then
-                s = s.Substring(0, s.Length - 1)
-            End If
-            treeView1.Nodes(2).Nodes.Add(t.Name + "(" + s + ")")
-        Next
 
-        ' methods
-        treeView1.Nodes.Add(New TreeNode("Methods"))
-        Dim methods As Reflection.MethodInfo() = t.GetMethods()
-        For Each m As Reflection.MethodInfo In methods
-            ' For an override, the signature shown comes from the method's first declaration.
-            treeView1.Nodes(3).Nodes.Add(If(m.IsStatic, "  static", "") + "  " + _
-                m.GetBaseDefinition.ToString)
-        Next
+            ' constructors
+            treeView1.Nodes.Add(New TreeNode("Constructors"))
+            Dim constructors As Reflection.ConstructorInfo() = t.GetConstructors()
+            For Each c As Reflection.ConstructorInfo In constructors
+                Dim s As String = ""
+                Dim pars As Reflection.ParameterInfo() = c.GetParameters()
+                For Each p As Reflection.ParameterInfo In pars
+                    s &= p.ParameterType.ToString + " " + p.Name + ","
+                Next
+                ' This drops the trailing comma. A parameterless constructor leaves s empty and shows
+                ' "()".
+                If s.Length > 0 Then
+                    s = s.Substring(0, s.Length - 1)
+                End If
+                treeView1.Nodes(2).Nodes.Add(t.Name + "(" + s + ")")
+            Next
 
-        ' properties
-        treeView1.Nodes.Add(New TreeNode("Properties"))
-        Dim properties As Reflection.PropertyInfo() = t.GetProperties()
-        For Each p As Reflection.PropertyInfo In properties
-            treeView1.Nodes(4).Nodes.Add(p.PropertyType.ToString + "  " + p.Name + _
-            ",   {" + If(p.CanRead, "get; ", "") + If(p.CanWrite, "set;", "") + "}")
-        Next
+            ' methods
+            treeView1.Nodes.Add(New TreeNode("Methods"))
+            Dim methods As Reflection.MethodInfo() = t.GetMethods()
+            For Each m As Reflection.MethodInfo In methods
+                ' For an override, the signature shown comes from the method's first declaration.
+                treeView1.Nodes(3).Nodes.Add(If(m.IsStatic, "  static", "") + "  " + _
+                    m.GetBaseDefinition.ToString)
+            Next
 
-        ' events
-        treeView1.Nodes.Add(New TreeNode("Events"))
-        Dim events As Reflection.EventInfo() = t.GetEvents()
-        For Each e2 As Reflection.EventInfo In events
-            treeView1.Nodes(5).Nodes.Add(e2.EventHandlerType.ToString + "  " + e2.Name)
-        Next
+            ' properties
+            treeView1.Nodes.Add(New TreeNode("Properties"))
+            Dim properties As Reflection.PropertyInfo() = t.GetProperties()
+            For Each p As Reflection.PropertyInfo In properties
+                treeView1.Nodes(4).Nodes.Add(p.PropertyType.ToString + "  " + p.Name + _
+                ",   {" + If(p.CanRead, "get; ", "") + If(p.CanWrite, "set;", "") + "}")
+            Next
 
-        ' interfaces
-        treeView1.Nodes.Add(New TreeNode("Interfaces"))
-        Dim interfaces As Type() = t.GetInterfaces()
-        For Each t2 As Type In interfaces
-            treeView1.Nodes(6).Nodes.Add("" + t2.Name)
-        Next
+            ' events
+            treeView1.Nodes.Add(New TreeNode("Events"))
+            Dim events As Reflection.EventInfo() = t.GetEvents()
+            For Each e2 As Reflection.EventInfo In events
+                treeView1.Nodes(5).Nodes.Add(e2.EventHandlerType.ToString + "  " + e2.Name)
+            Next
 
-        ' nested types
-        treeView1.Nodes.Add(New TreeNode("Nested Types"))
-        Dim nested As Type() = t.GetNestedTypes()
-        For Each t2 As Type In nested
-            treeView1.Nodes(7).Nodes.Add(t2.Name)
-        Next
+            ' interfaces
+            treeView1.Nodes.Add(New TreeNode("Interfaces"))
+            Dim interfaces As Type() = t.GetInterfaces()
+            For Each t2 As Type In interfaces
+                treeView1.Nodes(6).Nodes.Add("" + t2.Name)
+            Next
 
-        ' finish
-        treeView1.EndUpdate()
-        Me.Cursor = Cursors.Default
+            ' nested types
+            treeView1.Nodes.Add(New TreeNode("Nested Types"))
+            Dim nested As Type() = t.GetNestedTypes()
+            For Each t2 As Type In nested
+                treeView1.Nodes(7).Nodes.Add(t2.Name)
+            Next
+        Catch exc As Exception
+            ' A member whose type can't be loaded: the tree shows what was read before it.
+            MessageBox.Show("Error: " + exc.Message)
+        Finally
+            ' finish
+            treeView1.EndUpdate()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub nETInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nETInfoToolStripMenuItem.Click
@@ -136,9 +146,9 @@ Public Class Form1
         ' 86400000 ms per day still fits in an Integer.
         Dim msecsInDay As Integer = 24 * msecsInHour
 
-        ' TickCount is a signed 32-bit count of milliseconds since system start. Example: 90061000
-        ' ms gives 1 day, 1 h, 1 min, 1 s.
-        Dim i As Integer = Environment.TickCount()
+        ' TickCount is a signed 32-bit count of milliseconds since system start, read as unsigned so
+        ' that it counts on past 24.9 days. Example: 90061000 ms gives 1 day, 1 h, 1 min, 1 s.
+        Dim i As Long = Environment.TickCount() And &HFFFFFFFFL
         Dim days As Integer = i \ msecsInDay
         i = i Mod msecsInDay
         Dim hours As Integer = i \ msecsInHour

@@ -65,7 +65,7 @@ Public Class FileListBox
         End If
 
         If uwzglednijPliki Then
-            If Not mFiltr Is Nothing Then
+            If Not String.IsNullOrEmpty(mFiltr) Then
                 ' The mask applies only to files. Directories and drives are always listed in
                 ' full.
                 listaPlikow = Directory.GetFiles(sciezkaKatalogu, mFiltr)
@@ -99,11 +99,6 @@ Public Class FileListBox
     ' aby zmienić prezentowany katalog lub wywołać zdarzenie sygnalizujące 
     ' dwukrotne kliknięcie pliku.
     Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.DoubleClick
-        ' When folder changes are disabled, the file double-click event is not raised either.
-        If Not MozliweZmienianieKatalogow Then
-            Exit Sub
-        End If
-
         ' "[..]" counts only when directories are listed, because it is added inside that branch.
         ' For example, with "[..]", 3 directories and 2 files, index 0 gives offset -1, indexes 1
         ' to 3 give directories 0 to 2, indexes 4 and 5 give files, and index 6 onward gives
@@ -134,10 +129,20 @@ Public Class FileListBox
             nazwaPliku = listaDyskow(offsetPliku - offsetDyski)
         End If
         ' And evaluates both operands, so Directory.Exists also receives Nothing, and it returns
-        ' False for it.
-        If Not nazwaPliku Is Nothing And Directory.Exists(nazwaPliku) Then
+        ' False for it. MozliweZmienianieKatalogow restricts only the folder changes, not the file
+        ' double-click.
+        If MozliweZmienianieKatalogow And Not nazwaPliku Is Nothing And Directory.Exists(nazwaPliku) Then
+            Dim poprzedniKatalog As String = sciezkaKatalogu
             sciezkaKatalogu = Path.GetFullPath(nazwaPliku)
-            PobierzZawartoscKatalogu()
+            Try
+                PobierzZawartoscKatalogu()
+            Catch ex As UnauthorizedAccessException
+                ' A folder the user may not read: the previous one stays shown.
+                sciezkaKatalogu = poprzedniKatalog
+                PobierzZawartoscKatalogu()
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
             OnZmianaKatalogu(Me, e)
             FileSystemWatcher1.Path = sciezkaKatalogu
         End If
@@ -161,12 +166,19 @@ Public Class FileListBox
             Return sciezkaKatalogu
         End Get
         Set(ByVal value As String)
-            ' The value is stored before the listing checks it, so a missing folder throws after
-            ' assignment, and the event and watcher update are skipped.
+            ' A missing folder throws here: the previous folder is shown again, and the event and
+            ' watcher update are skipped.
+            Dim poprzedniKatalog As String = sciezkaKatalogu
             sciezkaKatalogu = value
-            PobierzZawartoscKatalogu()
+            Try
+                PobierzZawartoscKatalogu()
+            Catch
+                sciezkaKatalogu = poprzedniKatalog
+                PobierzZawartoscKatalogu()
+                Throw
+            End Try
             OnZmianaKatalogu(Me, New EventArgs)
-            FileSystemWatcher1.Path = value
+            FileSystemWatcher1.Path = sciezkaKatalogu
         End Set
     End Property
 

@@ -21,9 +21,10 @@ Public Class Form1
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim ListaOsobPelnoletnich = (From osoba In Me.TelefonyDataSet.ListaOsob Where osoba.Wiek >= 18
                                     Order By osoba.Nazwisko, osoba.Imię Select osoba)
-        ' CopyToDataTable throws when no row has Wiek of 18 or more, and it keeps the ListaOsob
-        ' column names, which the grid's fixed columns bind to.
-        Dim tableLINQ = ListaOsobPelnoletnich.CopyToDataTable()
+        ' CopyToDataTable throws when no row has Wiek of 18 or more, so an empty copy of ListaOsob
+        ' stands for it then; both keep the ListaOsob column names, which the grid's fixed columns
+        ' bind to.
+        Dim tableLINQ = If(ListaOsobPelnoletnich.Any(), ListaOsobPelnoletnich.CopyToDataTable(), Me.TelefonyDataSet.ListaOsob.Clone())
         tableLINQ.TableName = "ListaOsobPelnoletnich"
 
         Dim tekst As String = "Kolumny tabeli:" & vbNewLine
@@ -32,9 +33,16 @@ Public Class Form1
         Next
         MessageBox.Show(tekst)
 
-        ' Tables.Add needs a name not yet in the data set, so a second click adds another
-        ' "ListaOsobPelnoletnich" and throws.
-        Me.TelefonyDataSet.Tables.Add(tableLINQ)
+        ' Tables.Add needs a name not yet in the data set, so the table of an earlier click (this
+        ' button's or Button2's), which the grid shows, takes the new rows instead. As in Form1_Load,
+        ' the grid is bound again after its list changes.
+        Me.DataGridView1.DataSource = Nothing
+        If Me.TelefonyDataSet.Tables.Contains(tableLINQ.TableName) Then
+            Me.TelefonyDataSet.Tables(tableLINQ.TableName).Clear()
+            Me.TelefonyDataSet.Tables(tableLINQ.TableName).Merge(tableLINQ)
+        Else
+            Me.TelefonyDataSet.Tables.Add(tableLINQ)
+        End If
         tekst = "Nazwy tabel:" & vbNewLine
         For Each table In Me.TelefonyDataSet.Tables
             tekst &= table.ToString & vbNewLine
@@ -42,6 +50,7 @@ Public Class Form1
         MessageBox.Show(tekst)
         ' Rows show in the query's surname, then first name order.
         TelefonyDataSetBindingSource.DataMember = tableLINQ.TableName
+        Me.DataGridView1.DataSource = Me.TelefonyDataSetBindingSource
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
@@ -57,8 +66,8 @@ Public Class Form1
                                            .Wiek = osoba.Wiek
                                            }).ToArray()
         Dim dt = New DataTable("ListaOsobPelnoletnich")
-        ' Column types are taken from the first adult, so First throws when there are none.
-        Dim pierwszy = ListaOsobPelnoletnich.First()
+        ' Column types are taken from the first adult, or from an empty Osoba when there are none.
+        Dim pierwszy = If(ListaOsobPelnoletnich.FirstOrDefault(), New Osoba With {.Imię = "", .Nazwisko = ""})
         ' Column names must match the grid columns' DataPropertyName values, since
         ' AutoGenerateColumns is off.
         Dim KolId = New DataColumn("Id")
@@ -96,13 +105,20 @@ Public Class Form1
         Next
         MessageBox.Show(tekst)
 
-        Me.TelefonyDataSet.Tables.Add(dt)
+        Me.DataGridView1.DataSource = Nothing
+        If Me.TelefonyDataSet.Tables.Contains(dt.TableName) Then
+            Me.TelefonyDataSet.Tables(dt.TableName).Clear()
+            Me.TelefonyDataSet.Tables(dt.TableName).Merge(dt)
+        Else
+            Me.TelefonyDataSet.Tables.Add(dt)
+        End If
         tekst = "Nazwy tabel:" & vbNewLine
         For Each table In Me.TelefonyDataSet.Tables
             tekst &= table.ToString & vbNewLine
         Next
         MessageBox.Show(tekst)
         TelefonyDataSetBindingSource.DataMember = dt.TableName
+        Me.DataGridView1.DataSource = Me.TelefonyDataSetBindingSource
     End Sub
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click

@@ -86,21 +86,21 @@ Public Class Form1
                     Where osoba.Wiek >= 18
                      Order By osoba.Wiek
                     Select New With {
-                        .Imię = osoba.Imię,
-                        .Nazwisko = osoba.Nazwisko,
-                        .Wiek = osoba.Wiek
+                        Key .Imię = osoba.Imię,
+                        Key .Nazwisko = osoba.Nazwisko,
+                        Key .Wiek = osoba.Wiek
                     }
 
         Dim zapytanie2 = From osoba In listaOsob
                    Where osoba.Imię.EndsWith("a")
                     Select New With {
-                        .Imię = osoba.Imię,
-                        .Nazwisko = osoba.Nazwisko,
-                        .Wiek = osoba.Wiek
+                        Key .Imię = osoba.Imię,
+                        Key .Nazwisko = osoba.Nazwisko,
+                        Key .Wiek = osoba.Wiek
                     }
 
-        ' VB anonymous types compare equal only by Key properties. None are marked Key here, so
-        ' Union, Intersect and Except compare instances by reference.
+        ' VB anonymous types compare equal only by Key properties, so all three are marked Key for
+        ' Union, Intersect and Except to compare the people by value.
         Dim połączenieSuma = zapytanie1.Union(zapytanie2)
         Dim połączenieIloczyn = zapytanie1.Intersect(zapytanie2)
         Dim połączenieRóżnica = zapytanie1.Except(zapytanie2)

@@ -33,16 +33,9 @@ Public Class Form1
         Next
         MessageBox.Show(tekst)
 
-        ' Tables.Add needs a name not yet in the data set, so the table of an earlier click (this
-        ' button's or Button2's), which the grid shows, takes the new rows instead. As in Form1_Load,
-        ' the grid is bound again after its list changes.
+        ' As in Form1_Load, the grid is bound again after its list changes.
         Me.DataGridView1.DataSource = Nothing
-        If Me.TelefonyDataSet.Tables.Contains(tableLINQ.TableName) Then
-            Me.TelefonyDataSet.Tables(tableLINQ.TableName).Clear()
-            Me.TelefonyDataSet.Tables(tableLINQ.TableName).Merge(tableLINQ)
-        Else
-            Me.TelefonyDataSet.Tables.Add(tableLINQ)
-        End If
+        DodajTabele(tableLINQ)
         tekst = "Nazwy tabel:" & vbNewLine
         For Each table In Me.TelefonyDataSet.Tables
             tekst &= table.ToString & vbNewLine
@@ -106,12 +99,7 @@ Public Class Form1
         MessageBox.Show(tekst)
 
         Me.DataGridView1.DataSource = Nothing
-        If Me.TelefonyDataSet.Tables.Contains(dt.TableName) Then
-            Me.TelefonyDataSet.Tables(dt.TableName).Clear()
-            Me.TelefonyDataSet.Tables(dt.TableName).Merge(dt)
-        Else
-            Me.TelefonyDataSet.Tables.Add(dt)
-        End If
+        DodajTabele(dt)
         tekst = "Nazwy tabel:" & vbNewLine
         For Each table In Me.TelefonyDataSet.Tables
             tekst &= table.ToString & vbNewLine
@@ -119,6 +107,17 @@ Public Class Form1
         MessageBox.Show(tekst)
         TelefonyDataSetBindingSource.DataMember = dt.TableName
         Me.DataGridView1.DataSource = Me.TelefonyDataSetBindingSource
+    End Sub
+
+    ' Tables.Add needs a name not yet in the data set, so the table of an earlier click (Button1's
+    ' or Button2's), which the grid shows, takes the new rows instead.
+    Private Sub DodajTabele(ByVal tabela As DataTable)
+        If Me.TelefonyDataSet.Tables.Contains(tabela.TableName) Then
+            Me.TelefonyDataSet.Tables(tabela.TableName).Clear()
+            Me.TelefonyDataSet.Tables(tabela.TableName).Merge(tabela)
+        Else
+            Me.TelefonyDataSet.Tables.Add(tabela)
+        End If
     End Sub
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click

@@ -5,18 +5,18 @@ Public Class Form1
     Private Shared Function PobierzRozszerzeniaPlikow() As SortedList(Of String, String)
         Dim klucz As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
         Dim rozszerzenia As New SortedList(Of String, String)
-        Dim kod As String, typ As String
+        Dim typ As String
 
-        For Each listaKodow As String In klucz.GetSubKeyNames()
+        For Each nazwaKlucza As String In klucz.GetSubKeyNames()
             ' Keeps names such as ".txt" and skips a bare "." and names starting with "._".
-            If listaKodow(0) = "." AndAlso listaKodow.Length > 1 AndAlso listaKodow(1) <> "_" Then
+            If nazwaKlucza(0) = "." AndAlso nazwaKlucza.Length > 1 AndAlso nazwaKlucza(1) <> "_" Then
                 Try
                     ' A key with no default value yields Nothing, so ToString throws and that
                     ' extension is left out.
-                    Using podklucz = klucz.OpenSubKey(listaKodow)
+                    Using podklucz = klucz.OpenSubKey(nazwaKlucza)
                         typ = podklucz.GetValue("").ToString()
                     End Using
-                    rozszerzenia.Add(listaKodow, typ)
+                    rozszerzenia.Add(nazwaKlucza, typ)
                 Catch ex As NullReferenceException
                     Continue For
                 End Try

@@ -52,9 +52,9 @@ Public Class Form1
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Dim miejsceNaFormulzre As New Form2
+        Dim miejsceNaFormularz As New Form2
         ' Creating Form1 also opens Form2 and Form3 as separate non-modal windows.
-        miejsceNaFormulzre.Show()
+        miejsceNaFormularz.Show()
         Dim miejsceNaTabeli As New Form3
         miejsceNaTabeli.Show()
 

@@ -1,6 +1,4 @@
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
-using Microsoft.VisualBasic.CompilerServices;
 
 namespace DragAndDrop
 {
@@ -12,33 +10,30 @@ namespace DragAndDrop
 		/// </summary>
 		private object dragDropSource; //przechowuje źródło danych, inicjuje w konstruktorze
 
-		public Form1() : base()
+		public Form1()
 		{
 			this.dragDropSource = null;
 			//This call is required by the designer.
 			this.InitializeComponent();
-			int i = 1;
-			do
+			for (int i = 1; i <= 10; i++)
 			{
-				ListBox1.Items.Add("lista 1, pozycja " + Conversions.ToString(i));
-				ListBox2.Items.Add("lista 2, pozycja " + Conversions.ToString(i));
-				ListBox3.Items.Add("lista 3, pozycja " + Conversions.ToString(i));
-				i = checked(i + 1);
+				ListBox1.Items.Add("lista 1, pozycja " + i);
+				ListBox2.Items.Add("lista 2, pozycja " + i);
+				ListBox3.Items.Add("lista 3, pozycja " + i);
 			}
-			while (i <= 10);
 		}
 		//obsługa zdarzenia MouseDown
-		private void ListBox1_MouseDown(object sender, System.Windows.Forms.MouseEventArgs e)
+		private void ListBox1_MouseDown(object sender, MouseEventArgs e)
 		{
 			ListBox lb = (ListBox)sender;
 			int index = lb.IndexFromPoint(e.X, e.Y);
-			dragDropSource = RuntimeHelpers.GetObjectValue(sender);
+			dragDropSource = sender;
 			if ((e.Button == MouseButtons.Left) && (index != -1))
 			{
 				// DoDragDrop blocks until the drop ends, and the item is removed only after the
 				// target reports Move, so Ctrl-copy or a cancelled drag leaves the source intact.
-				System.Windows.Forms.DragDropEffects effect = lb.DoDragDrop(RuntimeHelpers.GetObjectValue(lb.Items[index]), System.Windows.Forms.DragDropEffects.Copy | System.Windows.Forms.DragDropEffects.Move);
-				if (effect == System.Windows.Forms.DragDropEffects.Move)
+				DragDropEffects effect = lb.DoDragDrop(lb.Items[index], DragDropEffects.Copy | DragDropEffects.Move);
+				if (effect == DragDropEffects.Move)
 					lb.Items.RemoveAt(index);
 			}
 			// Cleared after every press, including non-left buttons or a press on empty space
@@ -50,18 +45,18 @@ namespace DragAndDrop
 		{
 			// KeyState bit 8 is Ctrl.
 			if (sender == dragDropSource)
-				e.Effect = System.Windows.Forms.DragDropEffects.None;
+				e.Effect = DragDropEffects.None;
 			else if ((e.KeyState & 8) == 8) // na jakim "obiekcie" postawiono kursor przeciągający i czy użytkownik przytrzymuje klawisz CTRL i myszą we wnętrzu listy wskazany element zostanie skopiowany
-				e.Effect = System.Windows.Forms.DragDropEffects.Copy;
+				e.Effect = DragDropEffects.Copy;
 			else
-				e.Effect = System.Windows.Forms.DragDropEffects.Move;
+				e.Effect = DragDropEffects.Move;
 		}
 		//obsługa zdarzenia DragDrop
 		private void ListBox1_DragDrop(object sender, DragEventArgs e)
 		{
 			int index;
 			ListBox lb = (ListBox)sender;
-			object text = e.Data.GetData(System.Windows.Forms.DataFormats.Text);
+			object text = e.Data.GetData(DataFormats.Text);
 			if (text == null)
 				return;
 			// e.X and e.Y are screen coordinates; a point past the last item gives -1, which

@@ -112,7 +112,7 @@ Public Class Form1
             treeView1.Nodes.Add(New TreeNode("Interfaces"))
             Dim interfaces As Type() = t.GetInterfaces()
             For Each t2 As Type In interfaces
-                treeView1.Nodes(6).Nodes.Add("" + t2.Name)
+                treeView1.Nodes(6).Nodes.Add(t2.Name)
             Next
 
             ' nested types

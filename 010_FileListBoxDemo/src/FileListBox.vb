@@ -114,26 +114,26 @@ Public Class FileListBox
 
         ' Stworzenie nazwy pliku lub katalogu, który dotyczy zdarzenia (w razie podwojnego 
         ' kliknięcia otwiera plik lub zmienia katalog).
-        Dim nazwaPliku As String = Nothing
+        Dim nazwaKatalogu As String = Nothing
         ' With no selection, SelectedIndex is -1, so the offset is -1 or -2 and no branch matches.
         If offsetPliku = -1 And liczbaSpecjalnychWpisow = 1 Then
             ' Path.GetFullPath below turns "folder\.." into the parent folder.
-            nazwaPliku = sciezkaKatalogu & "\.."
+            nazwaKatalogu = sciezkaKatalogu & "\.."
         End If
         If (offsetPliku >= 0) And (offsetPliku < offsetPlikow) Then
-            nazwaPliku = listaKatalogow(offsetPliku)
+            nazwaKatalogu = listaKatalogow(offsetPliku)
         End If
         If offsetPliku >= offsetDyski Then
             ' This uses the full drive string, so navigation goes to the drive's root, not the
             ' two-character label shown.
-            nazwaPliku = listaDyskow(offsetPliku - offsetDyski)
+            nazwaKatalogu = listaDyskow(offsetPliku - offsetDyski)
         End If
         ' And evaluates both operands, so Directory.Exists also receives Nothing, and it returns
         ' False for it. MozliweZmienianieKatalogow restricts only the folder changes, not the file
         ' double-click.
-        If MozliweZmienianieKatalogow And Not nazwaPliku Is Nothing And Directory.Exists(nazwaPliku) Then
+        If MozliweZmienianieKatalogow And Not nazwaKatalogu Is Nothing And Directory.Exists(nazwaKatalogu) Then
             Dim poprzedniKatalog As String = sciezkaKatalogu
-            sciezkaKatalogu = Path.GetFullPath(nazwaPliku)
+            sciezkaKatalogu = Path.GetFullPath(nazwaKatalogu)
             Try
                 PobierzZawartoscKatalogu()
             Catch ex As UnauthorizedAccessException
@@ -147,13 +147,13 @@ Public Class FileListBox
             FileSystemWatcher1.Path = sciezkaKatalogu
         End If
 
-        Dim nazwaPliku2 As String = Nothing
+        Dim nazwaPliku As String = Nothing
         If (offsetPliku >= offsetPlikow) And (offsetPliku < offsetDyski) Then
-            nazwaPliku2 = listaPlikow(offsetPliku - offsetPlikow)
+            nazwaPliku = listaPlikow(offsetPliku - offsetPlikow)
         End If
 
-        If Not nazwaPliku2 Is Nothing And File.Exists(nazwaPliku2) Then
-            OnDwukrotneKliknieciePliku(Me, e, Path.GetFullPath(nazwaPliku2))
+        If Not nazwaPliku Is Nothing And File.Exists(nazwaPliku) Then
+            OnDwukrotneKliknieciePliku(Me, e, Path.GetFullPath(nazwaPliku))
         End If
     End Sub
 

@@ -134,7 +134,7 @@ Public Class Form1
         ' Negating the length sorts the longest surnames first: lengths 9 and 5 become -9 and -5,
         ' so the 9-letter surname is listed first. Only first names ending in lowercase "a" pass
         ' the filter.
-        Dim imionaZANazwiskaMalejącoPoYDB = (From osoba In Me.TelefonyDataSet.ListaOsob Where osoba.Imię.EndsWith("a")
+        Dim imionaZANazwiskaMalejącoPoDługości = (From osoba In Me.TelefonyDataSet.ListaOsob Where osoba.Imię.EndsWith("a")
                                             Order By -osoba.Nazwisko.Length
                                             Select New With
                                                   {osoba.Id, osoba.Imię,
@@ -142,7 +142,7 @@ Public Class Form1
                                                   osoba.NumerTelefonu,
                                                   osoba.Wiek})
         Dim tekst As String = "Lista kobiet:" + vbNewLine
-        For Each osoba In imionaZANazwiskaMalejącoPoYDB
+        For Each osoba In imionaZANazwiskaMalejącoPoDługości
             tekst += osoba.Imię + " " + osoba.Nazwisko + vbNewLine
         Next
         MessageBox.Show(tekst)

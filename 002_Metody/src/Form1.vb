@@ -83,5 +83,5 @@ Public Class Form1
 
     Public Delegate Function DInc(ByVal n As Integer) As Integer
     Public Delegate Function DIsEqual(ByVal x As Double, ByVal y As Double) As Boolean
-    Public Delegate Sub DShow(ByVal o As [Object])
+    Public Delegate Sub DShow(ByVal o As Object)
 End Class

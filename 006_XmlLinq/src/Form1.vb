@@ -141,7 +141,7 @@ Public Class Form1
         If doc Is Nothing Then
             Exit Sub
         End If
-        Dim imions As IEnumerable(Of String) = _
+        Dim imiona As IEnumerable(Of String) = _
             From osoba As XElement In doc.Descendants("Osoba") _
             Where Integer.Parse(osoba.Element("Wiek").Value) >= 18 _
             Order By osoba.Element("Imię").Value _
@@ -149,7 +149,7 @@ Public Class Form1
                    osoba.Element("Nazwisko").Value & " (" & _
                    osoba.Element("Wiek").Value & ")"
         Dim lista As String = "Lista osób pełnoletnich:" & vbNewLine
-        For Each s As String In imions
+        For Each s As String In imiona
             lista &= s & vbNewLine
         Next
         MessageBox.Show(lista)
